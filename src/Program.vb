@@ -1,0 +1,5 @@
+Module Program
+    Sub Main()
+        Application.Run(New LoginForm())
+    End Sub
+End Module
