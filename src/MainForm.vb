@@ -76,10 +76,9 @@ Public Class MainForm
 
     Private Sub btnEliminar_Click(sender As Object, e As EventArgs) Handles btnEliminar.Click
         Dim seleccionados = ObtenerEntradasSeleccionadas()
-        ' Entries are matched by reference. The removal is written to disk only on the next save,
-        ' such as when adding or closing.
+        ' Entries are matched by reference. RefrescarLista writes the removal to disk at once.
         _entries.RemoveAll(Function(se) seleccionados.Contains(se))
-        MostrarEntradas()
+        RefrescarLista()
     End Sub
 
     ' Método para obtener las entradas seleccionadas en el DataGridView

@@ -90,4 +90,18 @@ Public Class PruebasCriptographik
             Assert.Equal("clave-g00gle", cifrado.Decrypt(entrada.EncryptedPassword))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EliminarQuitaLaFilaSeleccionadaDelArchivo()
+        Dim originales = CrearBoveda("maestra1", "Google", "Correo", "Banco")
+        Dim ventana As New MainForm("maestra1")
+        ventana.Show()
+        ventana.dgvPasswords.ClearSelection()
+        ventana.dgvPasswords.Rows(1).Selected = True
+        ventana.btnEliminar.PerformClick()
+        ventana.Hide()
+
+        Dim cargadas = New FileStorageService(RutaBoveda, New EncryptionService("maestra1")).Load()
+        Assert.Equal({originales(0).Id, originales(2).Id}, cargadas.Select(Function(e) e.Id))
+    End Sub
 End Class
