@@ -130,9 +130,15 @@ Public Class MainForm
 
         ' Si la contraseña ha sido cambiada exitosamente
         If formCambiar.PasswordChanged Then
+            ' Cifrar de nuevo cada contraseña, y el archivo, con la nueva masterPassword
+            Dim nuevoCifrado As New EncryptionService(formCambiar.txtNueva.Text)
+            For Each entrada In _entries
+                entrada.EncryptedPassword = nuevoCifrado.Encrypt(_encryptionService.Decrypt(entrada.EncryptedPassword))
+            Next
+            _storage = New FileStorageService(IO.Path.Combine(Application.StartupPath, "passwords.securedb"), nuevoCifrado)
             MessageBox.Show("Por seguridad, reinicie la aplicación.")
-            ' Reiniciar la app para que la nueva masterPassword se aplique en EncryptionService
-            Application.Restart()
+            ' Salir como con Salir: OnFormClosing guarda con la nueva clave y la aplicación termina
+            Me.Close()
         End If
     End Sub
 End Class
