@@ -32,6 +32,7 @@ Public Class FileStorageService
             Return JsonSerializer.Deserialize(Of List(Of PasswordEntry))(json)
         Catch ex As Exception
             MessageBox.Show("Error al cargar el archivo de contraseñas: " & ex.Message)
+            Environment.Exit(0) ' Cerrar la aplicación: una lista vacía se guardaría sobre el archivo que no se pudo leer
             Return New List(Of PasswordEntry)()
         End Try
     End Function

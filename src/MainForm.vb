@@ -19,6 +19,7 @@ Public Class MainForm
             _storage = New FileStorageService(path, _encryptionService)   ' Creamos el servicio de almacenamiento de archivos que guardará las entradas cifradas.
         Catch ex As Exception
             MessageBox.Show("Error inicializando almacenamiento: " & ex.Message)          ' Si hay un error al inicializar el almacenamiento de archivos se muestra un mensaje.
+            Environment.Exit(0) ' y se cierra la aplicación, porque sin almacenamiento no se puede cargar ni guardar
         End Try
     End Sub
 
