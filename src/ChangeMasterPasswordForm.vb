@@ -55,15 +55,15 @@ Public Class ChangeMasterPasswordForm
     End Sub
 
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles txtNueva.TextChanged
+    Private Sub txtNueva_TextChanged(sender As Object, e As EventArgs) Handles txtNueva.TextChanged
 
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles txtConfirmar.TextChanged
+    Private Sub txtConfirmar_TextChanged(sender As Object, e As EventArgs) Handles txtConfirmar.TextChanged
 
     End Sub
 
-    Private Sub Label2_Click(sender As Object, e As EventArgs) Handles lblConfirmar.Click
+    Private Sub lblConfirmar_Click(sender As Object, e As EventArgs) Handles lblConfirmar.Click
 
     End Sub
 End Class
