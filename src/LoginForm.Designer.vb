@@ -24,7 +24,7 @@ Partial Class LoginForm
     Private Sub InitializeComponent()
         Me.btnLogin = New System.Windows.Forms.Button()
         Me.txtMasterPassword = New System.Windows.Forms.TextBox()
-        Me.Login = New System.Windows.Forms.Label()
+        Me.lblPassword = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
         'btnLogin
@@ -43,21 +43,21 @@ Partial Class LoginForm
         Me.txtMasterPassword.Size = New System.Drawing.Size(165, 20)
         Me.txtMasterPassword.TabIndex = 1
         '
-        'Login
+        'lblPassword
         '
-        Me.Login.AutoSize = True
-        Me.Login.Location = New System.Drawing.Point(91, 38)
-        Me.Login.Name = "Login"
-        Me.Login.Size = New System.Drawing.Size(53, 13)
-        Me.Login.TabIndex = 2
-        Me.Login.Text = "Password"
+        Me.lblPassword.AutoSize = True
+        Me.lblPassword.Location = New System.Drawing.Point(91, 38)
+        Me.lblPassword.Name = "lblPassword"
+        Me.lblPassword.Size = New System.Drawing.Size(53, 13)
+        Me.lblPassword.TabIndex = 2
+        Me.lblPassword.Text = "Password"
         '
         'LoginForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(243, 152)
-        Me.Controls.Add(Me.Login)
+        Me.Controls.Add(Me.lblPassword)
         Me.Controls.Add(Me.txtMasterPassword)
         Me.Controls.Add(Me.btnLogin)
         Me.Name = "LoginForm"
@@ -69,5 +69,5 @@ Partial Class LoginForm
 
     Friend WithEvents btnLogin As Button
     Friend WithEvents txtMasterPassword As TextBox
-    Friend WithEvents Login As Label
+    Friend WithEvents lblPassword As Label
 End Class
