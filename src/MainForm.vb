@@ -9,7 +9,7 @@ Public Class MainForm
         InitializeComponent()
         Me.masterPassword = masterPassword
 
-        ' 1) Instanciamos tu servicio de cifrado con la clave maestra
+        ' Instanciamos el servicio de cifrado con la clave maestra
         _encryptionService = New EncryptionService(masterPassword)
 
         ' Inicializamos el almacenamiento en fichero único
