@@ -25,7 +25,6 @@ Public Class MainForm
 
 
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        _entries = New List(Of PasswordEntry)
         ' If this returns Nothing, MostrarEntradas leaves the grid empty.
         _entries = _storage.Load()
         MostrarEntradas()
